@@ -35,12 +35,22 @@ Public Module GeneralDefinitions_Jaldetia
     Friend PendingText As String
     Public Software_MaintenanceExpiry As Date
     Public Software_Maintenance_Expired As Boolean = False
+
+    ' Folders, files and saved-setting names that the dialogs use. The paths are appended to
+    ' Application.StartupPath, so each starts with a backslash.
+    Public DATA_FOLDER As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
+    Public INSTALL_FOLDER As String = Application.StartupPath
+    Public HelpFilePath As String = "\help.chm"
+    Public license_file As String = "\LicenseHelper.exe"
+    Public DllDirectory As String = "\"
+    Public C1Tools As String = "C1Tools"
+    Public MainFrmTitle As String = "License Manager"
+    Public License_HID As String = "HID"
     Friend Sub ShowMaintenanceNotice(ByVal DaysToExpiry As Long, ByVal Customer As String)
 
         Dim frmMNT As New frmMaintenance
-        ' Starts as expired and is cleared only for 1 to 14 days left, so 15 or more days also
-        ' leaves this True and shows only the general notice text.
-        Software_Maintenance_Expired = True
+        ' Expired only when no days are left; 15 or more days show only the general notice text.
+        Software_Maintenance_Expired = (DaysToExpiry <= 0)
         With frmMNT
             If DaysToExpiry > 0 And DaysToExpiry < 15 Then
                 .lblMessage.Text = "Your 'Maintenance Plan' will expire in " & DaysToExpiry & " days!"
@@ -85,7 +95,7 @@ Public Module GeneralDefinitions_Jaldetia
                 ' A response with a DTD throws here and ends in the address message below, as do
                 ' no network and a missing coordinates element.
                 settings.DtdProcessing = DtdProcessing.Prohibit
-                Using reader As XmlReader = XmlReader.Create("http://maps.google.com/maps/geo?q='" & Uri.EscapeDataString(strAddress) & "'&output=xml&key=" & strGoogleEarthAPI, settings)
+                Using reader As XmlReader = XmlReader.Create(My.Settings.GeocoderURL & "?q='" & Uri.EscapeDataString(strAddress) & "'&output=xml&key=" & strGoogleEarthAPI, settings)
                     xml.Load(reader)
                 End Using
                 ' The coordinates text is ordered longitude, latitude, altitude, so "13.4,52.5,0"

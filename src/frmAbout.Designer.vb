@@ -132,7 +132,7 @@ Partial Class frmAbout
         '
         resources.ApplyResources(Me.Label3, "Label3")
         Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.Image = Resources2.GallaRaLogo
+        Me.Label3.Image = Global.BelbeVan.My.Resources.Resources.GallaRaLogo
         Me.Label3.Name = "Label3"
         '
         'imgLogo

@@ -57,6 +57,6 @@ Err_Handler:
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        lblWelcome.Text = AboutText
     End Sub
 End Class

@@ -196,13 +196,13 @@ Partial Class frmChart
         '
         'XAxisToolStripMenuItem
         '
-        Me.XAxisToolStripMenuItem.Image = Global.Resources2.bullet_green
+        Me.XAxisToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.bullet_green
         resources.ApplyResources(Me.XAxisToolStripMenuItem, "XAxisToolStripMenuItem")
         Me.XAxisToolStripMenuItem.Name = "XAxisToolStripMenuItem"
         '
         'YAxisToolStripMenuItem
         '
-        Me.YAxisToolStripMenuItem.Image = Global.Resources2.bullet_green
+        Me.YAxisToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.bullet_green
         resources.ApplyResources(Me.YAxisToolStripMenuItem, "YAxisToolStripMenuItem")
         Me.YAxisToolStripMenuItem.Name = "YAxisToolStripMenuItem"
         '
@@ -210,7 +210,7 @@ Partial Class frmChart
         '
         Me.btnLogScale.CheckOnClick = True
         Me.btnLogScale.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnLogScale.Image = Global.Resources2.LogScale
+        Me.btnLogScale.Image = Global.BelbeVan.My.Resources.Resources.LogScale
         resources.ApplyResources(Me.btnLogScale, "btnLogScale")
         Me.btnLogScale.Name = "btnLogScale"
         '
@@ -261,25 +261,25 @@ Partial Class frmChart
         '
         'SaveAsJPGToolStripMenuItem
         '
-        Me.SaveAsJPGToolStripMenuItem.Image = Global.Resources2.photo
+        Me.SaveAsJPGToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.photo
         resources.ApplyResources(Me.SaveAsJPGToolStripMenuItem, "SaveAsJPGToolStripMenuItem")
         Me.SaveAsJPGToolStripMenuItem.Name = "SaveAsJPGToolStripMenuItem"
         '
         'SaveAsBMPToolStripMenuItem
         '
-        Me.SaveAsBMPToolStripMenuItem.Image = Global.Resources2.photo
+        Me.SaveAsBMPToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.photo
         resources.ApplyResources(Me.SaveAsBMPToolStripMenuItem, "SaveAsBMPToolStripMenuItem")
         Me.SaveAsBMPToolStripMenuItem.Name = "SaveAsBMPToolStripMenuItem"
         '
         'SaveAsWMFToolStripMenuItem
         '
-        Me.SaveAsWMFToolStripMenuItem.Image = Global.Resources2.photo
+        Me.SaveAsWMFToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.photo
         resources.ApplyResources(Me.SaveAsWMFToolStripMenuItem, "SaveAsWMFToolStripMenuItem")
         Me.SaveAsWMFToolStripMenuItem.Name = "SaveAsWMFToolStripMenuItem"
         '
         'SaveAsTIFFToolStripMenuItem
         '
-        Me.SaveAsTIFFToolStripMenuItem.Image = Global.Resources2.photo
+        Me.SaveAsTIFFToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.photo
         resources.ApplyResources(Me.SaveAsTIFFToolStripMenuItem, "SaveAsTIFFToolStripMenuItem")
         Me.SaveAsTIFFToolStripMenuItem.Name = "SaveAsTIFFToolStripMenuItem"
         '

@@ -7,9 +7,9 @@ Partial Public Class frmChart
 #Region "Objects & variables"
     ''' <summary>
     ''' The chart lives in this field rather than in InitializeComponent, so every handler below
-    ''' works on this one instance.
+    ''' works on this one instance. The caller fills it before showing the form.
     ''' </summary>
-    Private c1Chart As New C1Chart
+    Friend c1Chart As New C1Chart
 #End Region
 
 #Region "Constructors"
@@ -218,6 +218,38 @@ Partial Public Class frmChart
     End Sub
 
 #Region "Other methods"
+    Private Sub frmChart_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The chart takes the room right of the grid, and its series are listed in order.
+        c1Chart.SetBounds(dgData.Right + 6, dgData.Top, ClientSize.Width - dgData.Right - 12, ClientSize.Height - dgData.Top - 6)
+        c1Chart.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        Me.Controls.Add(c1Chart)
+
+        cmbDataset.Items.Clear()
+        For i = 0 To c1Chart.ChartGroups(0).ChartData.SeriesList.Count - 1
+            cmbDataset.Items.Add(c1Chart.ChartGroups(0).ChartData.SeriesList(i).Label)
+        Next
+        If cmbDataset.Items.Count > 0 Then cmbDataset.SelectedIndex = 0
+    End Sub
+
+    Private Sub frmChart_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub frmChart_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & HelpFilePath, HelpNavigator.TopicId, Me.Name)
+    End Sub
+
+    Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & HelpFilePath, HelpNavigator.TopicId, Me.Name)
+    End Sub
+
+    Private Sub btnLogScale_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The values are on X (column "v"), so the log scale applies to the X axis.
+        c1Chart.ChartArea.AxisX.IsLogarithmic = btnLogScale.Checked
+    End Sub
+
     Private Sub cmbDataset_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDataset.SelectedIndexChanged
         Try
             ' The index picks a series of chart group 0 by position, so the combo items must

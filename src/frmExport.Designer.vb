@@ -50,7 +50,7 @@ Partial Class frmExport
         resources.ApplyResources(Me.btnPrintG, "btnPrintG")
         Me.btnPrintG.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnPrintG.ForeColor = System.Drawing.Color.Black
-        Me.btnPrintG.Image = Global.BelbeVan.AppIcons.Print24
+        Me.btnPrintG.Image = Global.BelbeVan.My.Resources.Resources.Print24
         Me.btnPrintG.Name = "btnPrintG"
         Me.btnPrintG.UseVisualStyleBackColor = True
         '
@@ -59,7 +59,7 @@ Partial Class frmExport
         resources.ApplyResources(Me.btnSaveG, "btnSaveG")
         Me.btnSaveG.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnSaveG.ForeColor = System.Drawing.Color.Black
-        Me.btnSaveG.Image = Global.BelbeVan.AppIcons.Save
+        Me.btnSaveG.Image = Global.BelbeVan.My.Resources.Resources.Save
         Me.btnSaveG.Name = "btnSaveG"
         Me.btnSaveG.UseVisualStyleBackColor = True
         '
@@ -99,7 +99,7 @@ Partial Class frmExport
         resources.ApplyResources(Me.btnPrintT, "btnPrintT")
         Me.btnPrintT.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnPrintT.ForeColor = System.Drawing.Color.Black
-        Me.btnPrintT.Image = Global.BelbeVan.AppIcons.Print24
+        Me.btnPrintT.Image = Global.BelbeVan.My.Resources.Resources.Print24
         Me.btnPrintT.Name = "btnPrintT"
         Me.btnPrintT.UseVisualStyleBackColor = True
         '
@@ -108,7 +108,7 @@ Partial Class frmExport
         resources.ApplyResources(Me.btnSaveT, "btnSaveT")
         Me.btnSaveT.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnSaveT.ForeColor = System.Drawing.Color.Black
-        Me.btnSaveT.Image = Global.BelbeVan.AppIcons.Excel24
+        Me.btnSaveT.Image = Global.BelbeVan.My.Resources.Resources.Excel24
         Me.btnSaveT.Name = "btnSaveT"
         Me.btnSaveT.UseVisualStyleBackColor = True
         '
@@ -158,7 +158,7 @@ Partial Class frmExport
         resources.ApplyResources(Me.btnBrows, "btnBrows")
         Me.btnBrows.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnBrows.ForeColor = System.Drawing.Color.Black
-        Me.btnBrows.Image = Global.BelbeVan.AppIcons.open16
+        Me.btnBrows.Image = Global.BelbeVan.My.Resources.Resources.open16
         Me.btnBrows.Name = "btnBrows"
         Me.btnBrows.UseVisualStyleBackColor = True
         '

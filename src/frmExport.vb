@@ -10,6 +10,27 @@ Partial Public Class frmExport
         AddHandler Me.HelpButtonClicked, AddressOf frmExport_HelpButtonClicked
     End Sub
 
+    Private Sub frmExport_HelpButtonClicked(sender As Object, e As System.ComponentModel.CancelEventArgs)
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & HelpFilePath, HelpNavigator.TopicId, Me.Name)
+    End Sub
+
+    ''' <summary>
+    ''' One checkbox per item on page, tagged with tag, its text "index - title" as the handlers
+    ''' read it back.
+    ''' </summary>
+    Private Sub AddOptions(ByVal items As Collection, ByVal page As TabPage, ByVal tag As Integer)
+        For i As Integer = 1 To items.Count
+            Dim chk As New CheckBox
+            chk.Text = i & " - " & items(i).Text
+            chk.Tag = tag
+            chk.Checked = True
+            chk.AutoSize = True
+            chk.Location = New Point(12, 12 + (i - 1) * 24)
+            page.Controls.Add(chk)
+        Next
+    End Sub
+
     Private Sub btnExit_Click(sender As Object, e As EventArgs)
         Me.Close()
     End Sub
@@ -89,6 +110,9 @@ Partial Public Class frmExport
         ' The stored folder is read from the registry. If nothing is stored, the default folder
         ' under the user's application data is used.
         Me.txtOutputFolder.Text = GetSetting("BelbeVan", "OutputFolder", "Export", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\_Export\")
+
+        AddOptions(Me.TOptionsControls, Me.tabTables, 2)
+        AddOptions(Me.GOptionsControls, Me.tabGraphs, 1)
 
         ' Callers fill both collections before showing the form. An empty collection hides its
         ' tab, and the remaining tab is widened to fill the form.
@@ -183,7 +207,8 @@ Partial Public Class frmExport
                             ' "Flow_.wmf" once "Graph" is removed, and finally "Flow.wmf".
                             StrFN = StrFN.Replace("__", "_").Replace("Graph", "").Replace("_.", ".")
 
-                            tmpProject.GenerateImageFromChart(CType(Me.GOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1Chart.C1Chart), 2, False).Save(StrFN)
+                            ' Image.Save passes the name to GDI+ as it is, so the separators must be the system's.
+                            tmpProject.GenerateImageFromChart(CType(Me.GOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1Chart.C1Chart), 2, False).Save(StrFN.Replace("\", IO.Path.DirectorySeparatorChar))
                             Cursor = Cursors.Default
 
                         End If

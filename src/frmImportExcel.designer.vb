@@ -143,13 +143,13 @@ Partial Class frmImportExcel
         '
         'btnPrintSourceT
         '
-        Me.btnPrintSourceT.Image = Global.BelbeVan.AppIcons.bullet_green
+        Me.btnPrintSourceT.Image = Global.BelbeVan.My.Resources.Resources.bullet_green
         resources.ApplyResources(Me.btnPrintSourceT, "btnPrintSourceT")
         Me.btnPrintSourceT.Name = "btnPrintSourceT"
         '
         'btnPrintPrevT
         '
-        Me.btnPrintPrevT.Image = Global.BelbeVan.AppIcons.bullet_green
+        Me.btnPrintPrevT.Image = Global.BelbeVan.My.Resources.Resources.bullet_green
         resources.ApplyResources(Me.btnPrintPrevT, "btnPrintPrevT")
         Me.btnPrintPrevT.Name = "btnPrintPrevT"
         '
@@ -160,7 +160,7 @@ Partial Class frmImportExcel
         '
         'btnPrintPrevCh
         '
-        Me.btnPrintPrevCh.Image = Global.BelbeVan.AppIcons.bullet_green
+        Me.btnPrintPrevCh.Image = Global.BelbeVan.My.Resources.Resources.bullet_green
         resources.ApplyResources(Me.btnPrintPrevCh, "btnPrintPrevCh")
         Me.btnPrintPrevCh.Name = "btnPrintPrevCh"
         '
@@ -173,13 +173,13 @@ Partial Class frmImportExcel
         '
         'SaveSourceTableToolStripMenuItem
         '
-        Me.SaveSourceTableToolStripMenuItem.Image = Global.BelbeVan.AppIcons.table
+        Me.SaveSourceTableToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.table
         resources.ApplyResources(Me.SaveSourceTableToolStripMenuItem, "SaveSourceTableToolStripMenuItem")
         Me.SaveSourceTableToolStripMenuItem.Name = "SaveSourceTableToolStripMenuItem"
         '
         'SaveDataPreviewTableToolStripMenuItem
         '
-        Me.SaveDataPreviewTableToolStripMenuItem.Image = Global.BelbeVan.AppIcons.table
+        Me.SaveDataPreviewTableToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.table
         resources.ApplyResources(Me.SaveDataPreviewTableToolStripMenuItem, "SaveDataPreviewTableToolStripMenuItem")
         Me.SaveDataPreviewTableToolStripMenuItem.Name = "SaveDataPreviewTableToolStripMenuItem"
         '
@@ -190,7 +190,7 @@ Partial Class frmImportExcel
         '
         'SaveDataPreviewPlotToolStripMenuItem
         '
-        Me.SaveDataPreviewPlotToolStripMenuItem.Image = Global.BelbeVan.AppIcons.PlotLine
+        Me.SaveDataPreviewPlotToolStripMenuItem.Image = Global.BelbeVan.My.Resources.Resources.PlotLine
         resources.ApplyResources(Me.SaveDataPreviewPlotToolStripMenuItem, "SaveDataPreviewPlotToolStripMenuItem")
         Me.SaveDataPreviewPlotToolStripMenuItem.Name = "SaveDataPreviewPlotToolStripMenuItem"
         '
@@ -436,7 +436,7 @@ Partial Class frmImportExcel
         '
         resources.ApplyResources(Me.btnImport, "btnImport")
         Me.btnImport.ForeColor = System.Drawing.Color.Black
-        Me.btnImport.Image = Global.BelbeVan.AppIcons.Import16
+        Me.btnImport.Image = Global.BelbeVan.My.Resources.Resources.Import16
         Me.btnImport.Name = "btnImport"
         Me.btnImport.UseVisualStyleBackColor = True
         '
@@ -446,7 +446,7 @@ Partial Class frmImportExcel
         Me.btnClose.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnClose.ForeColor = System.Drawing.Color.Black
-        Me.btnClose.Image = Global.BelbeVan.AppIcons.return16
+        Me.btnClose.Image = Global.BelbeVan.My.Resources.Resources.return16
         Me.btnClose.Name = "btnClose"
         Me.btnClose.UseVisualStyleBackColor = True
         '

@@ -76,6 +76,38 @@ Public Class frmImportExcel
         End Try
     End Sub
 
+    Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & HelpFilePath, HelpNavigator.TopicId, Me.Name)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the loaded sheet's columns and rows as "#n" in the column and row combos, and picks
+    ''' the first two columns and all rows.
+    ''' </summary>
+    Private Sub GetFlexGridCombos()
+        For Each cmb As ComboBox In New ComboBox() {cmbColDepth, cmbColTestValue}
+            cmb.Items.Clear()
+            For iCol As Integer = 1 To dgData.Cols.Count - 1
+                cmb.Items.Add("#" & iCol)
+            Next
+        Next
+        For Each cmb As ComboBox In New ComboBox() {cmbRowDepthFrom, cmbRowDepthTo, cmbRowTestFrom, cmbRowTestTo}
+            cmb.Items.Clear()
+            For iRow As Integer = 1 To dgData.Rows.Count - 1
+                cmb.Items.Add("#" & iRow)
+            Next
+        Next
+        If cmbColDepth.Items.Count = 0 Or cmbRowDepthFrom.Items.Count = 0 Then Exit Sub
+
+        cmbColDepth.SelectedIndex = 0
+        cmbColTestValue.SelectedIndex = Math.Min(1, cmbColTestValue.Items.Count - 1)
+        cmbRowDepthFrom.SelectedIndex = 0
+        cmbRowTestFrom.SelectedIndex = 0
+        cmbRowDepthTo.SelectedIndex = cmbRowDepthTo.Items.Count - 1
+        cmbRowTestTo.SelectedIndex = cmbRowTestTo.Items.Count - 1
+    End Sub
+
 #End Region
 #Region "Preview data"
 

@@ -45,7 +45,7 @@ Partial Class frmLicenseInfo_Updates
         'btnOrder
         '
         Me.btnOrder.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnOrder.Image = Global.BelbeVan.AppIcons.buy
+        Me.btnOrder.Image = Global.BelbeVan.My.Resources.Resources.buy
         Me.btnOrder.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnOrder.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.btnOrder.Location = New System.Drawing.Point(12, 369)
@@ -61,7 +61,7 @@ Partial Class frmLicenseInfo_Updates
         '
         Me.btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnClose.Image = Global.BelbeVan.AppIcons.Delete_16
+        Me.btnClose.Image = Global.BelbeVan.My.Resources.Resources.Delete_16
         Me.btnClose.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnClose.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.btnClose.Location = New System.Drawing.Point(369, 370)

@@ -15,6 +15,11 @@ Public Class frmLicenseInfo_Updates
 
     End Sub
 
+    Private Sub frmLicenseInfo_Updates_HelpButtonClicked(sender As Object, e As System.ComponentModel.CancelEventArgs)
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & HelpFilePath, HelpNavigator.TopicId, Me.Name)
+    End Sub
+
     Private Sub btnOrder_Click(sender As Object, e As EventArgs) Handles btnOrder.Click
 
         Try

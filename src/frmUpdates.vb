@@ -27,7 +27,7 @@ Public Class frmUpdates
             Me.Show()
             Application.DoEvents()
 
-            Dim ucheck As New com.bridafen.www.BelrilinVerifier
+            Dim ucheck As New com.belrilin.www.BelrilinVerifier
 
             Dim tmp As String = ""
 

@@ -26,7 +26,7 @@ Friend NotInheritable Class WelcomeForm
         ' Passing a folder path to Process.Start opens it in the Windows shell. Any failure, such
         ' as a missing folder, is swallowed, so the click just does nothing.
         Try
-            Process.Start(AppPaths.DataFolder)
+            Process.Start(DATA_FOLDER)
         Catch
         End Try
     End Sub

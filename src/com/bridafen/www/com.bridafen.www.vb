@@ -7,6 +7,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.ComponentModel
 Imports System.Xml.Serialization
+Imports BelbeVan.com.belrilin.www
 
 
 Namespace com.bridafen.www
