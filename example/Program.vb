@@ -37,7 +37,7 @@ Module Program
     Private Sub About()
         Dim f As New frmAbout
         f.AboutText = "BelbeVan example" & vbCrLf & "Dialogs shared by the geotechnical programs."
-        f.lblLicensedTo.Text = "Licensed to: Example Customer"
+        f.lblLicensedTo.Text = "Example Customer"
         f.ShowDialog()
         Console.WriteLine("lblWelcome = " & f.lblWelcome.Text)
     End Sub

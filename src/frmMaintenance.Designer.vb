@@ -65,7 +65,7 @@ Partial Class frmMaintenance
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmMaintenance"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Maintenance Plan"
         Me.ResumeLayout(False)
 

@@ -127,10 +127,10 @@ Public Class DataTests
             f.c1Chart = Chart("Profile", {12.34567, 1, -99999, 2}, {5, 3})
             f.Show()
             Assert.Equal({"Series 1", "Series 2"}, f.cmbDataset.Items.Cast(Of String))
-            Assert.Equal(12.34567, f.dgData.GetData(1, "v"))
-            Assert.Equal(1.0, f.dgData.GetData(1, "z"))
-            Assert.Null(f.dgData.GetData(2, "v"))
-            Assert.Equal(2.0, f.dgData.GetData(2, "z"))
+            Assert.Equal(12.34567, f.dgData.Rows(1)("v"))
+            Assert.Equal(1.0, f.dgData.Rows(1)("z"))
+            Assert.Null(f.dgData.Rows(2)("v"))
+            Assert.Equal(2.0, f.dgData.Rows(2)("z"))
 
             Dim folder As String = TempFolder()
             Answering(Sub() UiHelper.Raise(f, "SaveAsTextToolStripMenuItem_Click"), fileName:=folder & "/data.txt")
@@ -150,7 +150,7 @@ Public Class DataTests
             End Using
 
             f.cmbDataset.SelectedIndex = 1
-            Assert.Equal(5.0, f.dgData.GetData(1, "v"))
+            Assert.Equal(5.0, f.dgData.Rows(1)("v"))
             Assert.Equal(2, f.dgData.Rows.Count)
 
             f.btnLogScale.PerformClick()

@@ -103,7 +103,7 @@ Namespace Global.C1.Win.C1FlexGrid
 
         Default Public Property Item(colName As String) As Object
             Get
-                Return _g.GetData(_r, colName)
+                Return _g.GetData(_r, _g.ColIndex(colName))
             End Get
             Set(value As Object)
                 _g.SetData(_r, colName, value)
@@ -286,10 +286,6 @@ Namespace Global.C1.Win.C1FlexGrid
         ' The cell's value, Nothing for an empty cell.
         Public Function GetData(row As Integer, col As Integer) As Object
             Return _cells(row)(col)
-        End Function
-
-        Public Function GetData(row As Integer, colName As String) As Object
-            Return _cells(row)(ColIndex(colName))
         End Function
 
         Public Function SetData(row As Integer, col As Integer, value As Object) As Boolean
