@@ -22,7 +22,7 @@ Module Program
             Case "skins" : Skins()
             Case "updates" : Updates()
             Case "license" : License()
-            Case "licenseinfo" : LicenseInfo()
+            Case "licenseinfo" : LicenseInfo(args)
             Case "maintenance" : ShowMaintenanceNotice(If(args.Length > 1, CLng(args(1)), 5), "Example Customer")
                 Console.WriteLine("Software_Maintenance_Expired = " & Software_Maintenance_Expired)
             Case "export" : Export()
@@ -70,13 +70,28 @@ Module Program
         Console.WriteLine("saved HID = " & GetSetting(C1Tools, MainFrmTitle, License_HID, ""))
     End Sub
 
-    Private Sub LicenseInfo()
+    Private Sub LicenseInfo(ByVal args As String())
         strWebServerURL = StubServer & "qlmlicenseserver/qlmservice.asmx"
         Software_DownloadURL = StubServer & "download"
+        SoftwareName = "Jaldetia SPT" : SoftwareVersion = "2.0.0"
+        ' The caller's maintenance check: with no days left on the plan, Upgrade shows the notice.
+        Software_Maintenance_Expired = (If(args.Length > 1, CLng(args(1)), 30) <= 0)
         Dim f As New frmLicenseInfo_Updates
-        f.lblSoftwareDescr.Text = "Jaldetia SPT 2.0.0"
+        f.lblWelcome.Text = "You are using an unactivated version of " & SoftwareName & ". Thank you for your support."
+        f.lblSoftwareDescr.Text = SoftwareName & " " & SoftwareVersion
+        f.lblActKey.Text = SoftwareActivationKey
         f.lblCustomer.Text = "Example Customer"
         f.lblStatus.Text = "Not activated"
+        f.btnOrder.Visible = True
+        Dim reply As String() = New com.belrilin.www.BelrilinVerifier().Jaldetia_CheckUpdates(SoftwareName, SoftwareVersion).Split("|"c)
+        If reply(0) = "OK" Then
+            Software_LatestVersion = reply(1)
+            Software_ReleaseNotes = reply(2)
+            f.lnkUpgrade.Text = "Upgrade to version " & Software_LatestVersion
+            f.lnkUpgrade.Visible = True
+            f.lnkUpgrade.BringToFront()
+            f.lblUpdates.Text = Software_ReleaseNotes
+        End If
         f.ShowDialog()
         Console.WriteLine("blnShowLicenseManager = " & f.blnShowLicenseManager)
         Dim keyFile As String = Application.CommonAppDataPath & "/License_ActKey.txt"

@@ -22,6 +22,7 @@ Partial Public Class frmChart
         ' These handlers are attached here instead of with Handles; adding a Handles clause as
         ' well would run them twice.
         AddHandler KeyUp, AddressOf frmChart_KeyUp
+        KeyPreview = True
         AddHandler HelpButtonClicked, AddressOf frmChart_HelpButtonClicked
         AddHandler btnHelp.Click, AddressOf btnHelp_Click
         AddHandler btnLogScale.Click, AddressOf btnLogScale_Click

@@ -157,6 +157,11 @@ Public Class DataTests
             Assert.True(f.c1Chart.ChartArea.AxisX.IsLogarithmic)
             f.btnLogScale.PerformClick()
             Assert.False(f.c1Chart.ChartArea.AxisX.IsLogarithmic)
+
+            ' Escape pressed on the focused grid reaches the form's KeyUp handler and closes it.
+            Dim keyUp As Object() = {Message.Create(f.dgData.Handle, &H101, New IntPtr(Keys.Escape), IntPtr.Zero)}
+            GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgData, keyUp)
+            Assert.False(f.Visible)
         End Using
     End Sub
 End Class

@@ -86,12 +86,18 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub UpgradeShowsTheMaintenanceNoticeOnceExpired()
+    Public Sub UpgradeDownloadsUntilMaintenanceHasExpired()
         Software_Maintenance_Expired = True
         Using f As New frmLicenseInfo_Updates
             f.lblCustomer.Text = "Example Customer"
             Dim shown = Answering(Sub() Raise(f, "lnkUpgrade_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
             Assert.Contains("is expired!", shown.Single())
+        End Using
+        Software_Maintenance_Expired = False
+        Software_DownloadURL = "http://localhost:" & ServerFixture.FreePort() & "/download"
+        Using f As New frmLicenseInfo_Updates
+            Dim shown = Answering(Sub() Raise(f, "lnkUpgrade_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
+            Assert.StartsWith("You will now be directed to our website", shown.First())
         End Using
     End Sub
 End Class
