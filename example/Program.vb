@@ -171,7 +171,7 @@ Module Program
         Dim title As String = If(args.Length > 1, args(1), "Example project")
         Dim address As String = If(args.Length > 2, args(2), "Via Roma 1, Milano")
         LoadGoogleEarth(title, address)
-        Dim kmlFile As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & address.Replace(",", "_") & ".kml"
+        Dim kmlFile As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & String.Join("_", address.Split(",\/:*?""<>|".ToCharArray())) & ".kml"
         If File.Exists(kmlFile) Then Console.WriteLine(kmlFile & ":" & vbLf & File.ReadAllText(kmlFile))
     End Sub
 

@@ -80,8 +80,8 @@ Public Module GeneralDefinitions_Jaldetia
         If (strAddress = "") Or strPlacemark = "" Then MsgBox("Please enter the project title and address; then try again!", MsgBoxStyle.Information) : Exit Sub
 
         ' The same address always maps to the same file name, so the file from an earlier call is
-        ' replaced.
-        Dim kmlFile As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & strAddress.Replace(",", "_") & ".kml"
+        ' replaced. Commas and the characters a file name cannot hold become "_".
+        Dim kmlFile As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\" & String.Join("_", strAddress.Split(",\/:*?""<>|".ToCharArray())) & ".kml"
         ' The template must end inside an open Document element, because the text appended below
         ' closes Document and kml.
         File.Copy(Application.StartupPath & "\GE_proj_base.nov", kmlFile, True) ' existing is overwritten
@@ -103,9 +103,9 @@ Public Module GeneralDefinitions_Jaldetia
                 lon = Val(xml.GetElementsByTagName("coordinates").Item(0).InnerText.Split(",")(0))
                 lat = Val(xml.GetElementsByTagName("coordinates").Item(0).InnerText.Split(",")(1))
                 Dim strKML As String
-                strKML = "<Placemark><name>" & strPlacemark & "</name>" _
+                strKML = "<Placemark><name>" & System.Security.SecurityElement.Escape(strPlacemark) & "</name>" _
                         & "<visibility>1</visibility><styleUrl>#msn_donut</styleUrl><Point>" _
-                        & "<coordinates>" & lon & "," & lat & ",0</coordinates></Point></Placemark>" _
+                        & "<coordinates>" & lon.ToString(Globalization.CultureInfo.InvariantCulture) & "," & lat.ToString(Globalization.CultureInfo.InvariantCulture) & ",0</coordinates></Point></Placemark>" _
                         & "</Document></kml>"
                 sw.WriteLine(strKML)
                 ' Closed before the file is opened so the appended placemark is written to disk

@@ -97,7 +97,8 @@ Partial Public Class frmChart
     ''' BMP.
     ''' </summary>
     Private Sub SaveChartImage(ByVal filterIndex As Integer)
-        Dim clr As New Color
+        Dim clr As Color = c1Chart.ChartArea.Style.BackColor
+        Dim plotClr As Color = c1Chart.ChartArea.PlotArea.BackColor, chartClr As Color = c1Chart.BackColor
         Try
             Dim dlg = New SaveFileDialog
             With dlg
@@ -126,8 +127,8 @@ Partial Public Class frmChart
                     imgFormat = Imaging.ImageFormat.Bmp
             End Select
 
-            ' The chart area colour is kept in clr so Finally can put it back whether or not the
-            ' save succeeds.
+            ' The colours are kept in clr, plotClr and chartClr so Finally can put them back
+            ' whether or not the save succeeds.
             clr = c1Chart.ChartArea.Style.BackColor
             c1Chart.ChartArea.PlotArea.BackColor = Color.White
             c1Chart.ChartArea.Style.BackColor = Color.White
@@ -143,6 +144,8 @@ Partial Public Class frmChart
             MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         Finally
             c1Chart.ChartArea.Style.BackColor = clr
+            c1Chart.ChartArea.PlotArea.BackColor = plotClr
+            c1Chart.BackColor = chartClr
             Cursor = Cursors.Default
         End Try
     End Sub

@@ -38,7 +38,7 @@ Partial Public Class frmExport
     Private Sub btnSaveExcel_Click(sender As Object, e As EventArgs) Handles btnSaveT.Click
 
         Try
-            Call ValidateOutputFolder()
+            If Not ValidateOutputFolder() Then Exit Try
 
             Dim FN As String
 
@@ -62,12 +62,12 @@ Partial Public Class frmExport
                             FN = ""
                             ' The file name comes from the checkbox text between the first and
                             ' second hyphen. For example, "3 - Results Table" becomes
-                            ' "Results_Table", then "...\Tables\Results_Table.xls", and finally
-                            ' "Results.xls" after the replacements below.
+                            ' "Results_Table.xls", and then "...\Tables\Results.xls" after the
+                            ' replacements below, which touch the name and not the folder.
                             FN = (FO.Text.Split("-")(1).Trim()).Replace(" ", "_").Replace("(", "_").Replace(")", "_")
-                            FN = Me.txtOutputFolder.Text + "Tables\" + FN + ".xls"
+                            FN = FN + ".xls"
 
-                            FN = FN.Replace("__", "_").Replace("_Table.", ".")
+                            FN = Me.txtOutputFolder.Text + "Tables\" + FN.Replace("__", "_").Replace("_Table.", ".")
                             ' The number before the first hyphen is the item's index in
                             ' TOptionsControls. A VB Collection is 1-based, so "0 - ..." or a
                             ' non-numeric prefix makes Item throw.
@@ -155,7 +155,8 @@ Partial Public Class frmExport
 
     End Sub
 
-    Private Sub ValidateOutputFolder()
+    ''' <summary>False, after telling the user, when the folder is missing and is not the default.</summary>
+    Private Function ValidateOutputFolder() As Boolean
         Me.txtOutputFolder.Text = Me.txtOutputFolder.Text.Trim
         ' A trailing backslash is required because callers append "Tables\" or "Charts\" directly
         ' to this text.
@@ -166,7 +167,7 @@ Partial Public Class frmExport
             ' produces the message.
             If (My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\_Export\") <> Me.txtOutputFolder.Text Then
                 MsgBox("Folder does not exist:" & vbCrLf & Me.txtOutputFolder.Text & vbCrLf & vbCrLf & "Please specify a valid output folder and try again!", MsgBoxStyle.Information)
-                Exit Sub
+                Return False
             Else
                 System.IO.Directory.CreateDirectory(Me.txtOutputFolder.Text)
             End If
@@ -174,13 +175,14 @@ Partial Public Class frmExport
         ' Both subfolders are created here, so neither save handler needs to check for them.
         If Not System.IO.Directory.Exists(Me.txtOutputFolder.Text & "Charts\") Then System.IO.Directory.CreateDirectory(Me.txtOutputFolder.Text & "Charts\")
         If Not System.IO.Directory.Exists(Me.txtOutputFolder.Text & "Tables\") Then System.IO.Directory.CreateDirectory(Me.txtOutputFolder.Text & "Tables\")
+        Return True
 
-    End Sub
+    End Function
 
     Private Sub btnSaveG_Click(sender As Object, e As EventArgs) Handles btnSaveG.Click
 
         Try
-            Call ValidateOutputFolder()
+            If Not ValidateOutputFolder() Then Exit Try
 
             Dim StrFN As String
             Dim I As Short
@@ -201,11 +203,12 @@ Partial Public Class frmExport
                             ' after the export.
                             CType(Me.GOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1Chart.C1Chart).BackColor = Color.White
                             StrFN = (FO.Text.Split("-")(1).Trim()).Replace(" ", "_").Replace("(", "_").Replace(")", "_")
-                            StrFN = Me.txtOutputFolder.Text + "Charts\" + StrFN + ".wmf"
+                            StrFN = StrFN + ".wmf"
 
                             ' For example, "2 - Flow Graph" becomes "Flow_Graph.wmf", then
-                            ' "Flow_.wmf" once "Graph" is removed, and finally "Flow.wmf".
-                            StrFN = StrFN.Replace("__", "_").Replace("Graph", "").Replace("_.", ".")
+                            ' "Flow_.wmf" once "Graph" is removed, and finally "Flow.wmf"; the
+                            ' folder is added after, so its name is left as it is.
+                            StrFN = Me.txtOutputFolder.Text + "Charts\" + StrFN.Replace("__", "_").Replace("Graph", "").Replace("_.", ".")
 
                             ' Image.Save passes the name to GDI+ as it is, so the separators must be the system's.
                             tmpProject.GenerateImageFromChart(CType(Me.GOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1Chart.C1Chart), 2, False).Save(StrFN.Replace("\", IO.Path.DirectorySeparatorChar))
@@ -270,6 +273,7 @@ Partial Public Class frmExport
                 Me.txtOutputFolder.Text = .SelectedPath
             End If
         End With
+        objExportFolder.Dispose()
 
     End Sub
 End Class

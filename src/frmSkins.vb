@@ -47,7 +47,8 @@ Public Class frmSkins
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
 
-            SaveSetting(Software, "SkinPath", "File", lblSkinPath.Text)
+            ' The "Nessuno" placeholder is not a path, so the stored one is kept.
+            If lblSkinPath.Text <> "Nessuno" Then SaveSetting(Software, "SkinPath", "File", lblSkinPath.Text)
             ' Stored as "0" for no skin and "1" for a skin; the load step treats any value other
             ' than "0" as a skin.
             SaveSetting(Software, "SkinPath", "Status", IIf(opt1.Checked, 0, 1))

@@ -49,6 +49,15 @@ Public Class DataTests
             Using img = Image.FromFile(folder & "Charts/Profile.wmf")
                 Assert.Equal(New Size(600, 400), img.Size)
             End Using
+
+            ' A folder whose name holds "Graph", "__" and "_Table." keeps it: only file names change.
+            Dim other As String = Path.Combine(TempFolder(), "Graph__Table.1") & "/"
+            Directory.CreateDirectory(other)
+            f.txtOutputFolder.Text = other
+            Answering(Sub() f.btnSaveT.PerformClick(), "No")
+            Answering(Sub() f.btnSaveG.PerformClick(), "No")
+            Assert.True(File.Exists(other & "Tables/Results.xls"))
+            Assert.True(File.Exists(other & "Charts/Profile.wmf"))
         End Using
     End Sub
 
@@ -60,7 +69,7 @@ Public Class DataTests
             Dim folder As String = Path.Combine(TempFolder(), "missing") & "/"
             f.txtOutputFolder.Text = folder
             Dim said = Answering(Sub() f.btnSaveT.PerformClick(), "No")
-            Assert.StartsWith("Folder does not exist:", said.First())
+            Assert.StartsWith("Folder does not exist:", said.Single())
             Assert.False(Directory.Exists(folder))
         End Using
     End Sub
@@ -143,11 +152,16 @@ Public Class DataTests
             back.LoadExcel(folder & "/data.xls", "Data", FileFlags.None)
             Assert.Equal("Depth", back.GetData(1, 3))
 
+            ' Cancelling the dialog leaves the chart's colours as they were; so does a save.
+            f.c1Chart.ChartArea.Style.BackColor = Color.LightYellow
+            Answering(Sub() UiHelper.Raise(f, "SaveAsBMPToolStripMenuItem_Click"))
+            Assert.Equal(Color.LightYellow, f.c1Chart.ChartArea.Style.BackColor)
             Answering(Sub() UiHelper.Raise(f, "SaveAsJPGToolStripMenuItem_Click"), fileName:=folder & "/chart.jpg")
             Using img = Image.FromFile(folder & "/chart.jpg")
                 Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
                 Assert.Equal(New Size(CInt(f.c1Chart.Width * 1.5), CInt(f.c1Chart.Height * 1.5)), img.Size)
             End Using
+            Assert.Equal(Color.LightYellow, f.c1Chart.ChartArea.Style.BackColor)
 
             f.cmbDataset.SelectedIndex = 1
             Assert.Equal(5.0, f.dgData.Rows(1)("v"))

@@ -73,6 +73,20 @@ Public Class ServiceTests
         Assert.Contains("<coordinates>9.19,45.4642,0</coordinates>", text)
         Assert.EndsWith("</Document></kml>", text.TrimEnd())
 
+        ' A title with "&", an address with "/" and a culture with decimal commas still give a
+        ' well-formed file beside the others, with the coordinates in invariant form.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Answering(Sub() LoadGoogleEarth("Smith & Sons", "Corso Como 10/A, Milano"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim placemark As New Xml.XmlDocument
+        placemark.Load(Path.Combine(Path.GetDirectoryName(kml.Replace("\", "/")), "Corso Como 10_A_ Milano.kml"))
+        Assert.Equal("Smith & Sons", placemark.GetElementsByTagName("name").Item(1).InnerText)
+        Assert.Equal("9.188,45.482,0", placemark.GetElementsByTagName("coordinates").Item(0).InnerText)
+
         Assert.Contains("not accurate enough", Answering(Sub() LoadGoogleEarth("Site B", "Nowhere 99")).Single())
         Assert.StartsWith("Please enter the project title and address", Answering(Sub() LoadGoogleEarth("Site C", "")).Single())
     End Sub
