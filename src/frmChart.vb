@@ -127,9 +127,8 @@ Partial Public Class frmChart
                     imgFormat = Imaging.ImageFormat.Bmp
             End Select
 
-            ' The colours are kept in clr, plotClr and chartClr so Finally can put them back
-            ' whether or not the save succeeds.
-            clr = c1Chart.ChartArea.Style.BackColor
+            ' The colours kept in clr, plotClr and chartClr before the dialog are put back by
+            ' Finally whether or not the save succeeds.
             c1Chart.ChartArea.PlotArea.BackColor = Color.White
             c1Chart.ChartArea.Style.BackColor = Color.White
 
