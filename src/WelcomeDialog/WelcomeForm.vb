@@ -7,10 +7,10 @@ Friend NotInheritable Class WelcomeForm
     ''' <summary>
     ''' lnkWeb_LinkClicked
     ''' </summary>
-    Private Sub lnkWeb_LinkClicked(ByVal e As Object, ByVal o As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWeb.LinkClicked
+    Private Sub lnkWeb_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWeb.LinkClicked
     End Sub
 
-    Private Sub lnkEULA_LinkClicked(e As Object, o As LinkLabelLinkClickedEventArgs) Handles lnkEULA.LinkClicked
+    Private Sub lnkEULA_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkEULA.LinkClicked
     End Sub
 
 
@@ -18,7 +18,7 @@ Friend NotInheritable Class WelcomeForm
     ''' <summary>
     ''' OKButton_Click
     ''' </summary>
-    Private Sub OKButton_Click(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub OKButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Close()
     End Sub
 
