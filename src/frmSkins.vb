@@ -11,13 +11,13 @@ Public Class frmSkins
 
     Private Sub frmSkins_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim _NoSkinPath As String
-            Dim sGet As String
+            Dim _SkinPath As String
+            Dim sStatus As String
 
-            _NoSkinPath = GetSetting(Software, "SkinPath", "File", Application.StartupPath & "\allsys.vssk")
-            sGet = GetSetting(Software, "SkinPath", "Status", "0")
+            _SkinPath = GetSetting(Software, "SkinPath", "File", Application.StartupPath & "\allsys.vssk")
+            sStatus = GetSetting(Software, "SkinPath", "Status", "0")
 
-            If sGet = "0" Then
+            If sStatus = "0" Then
                 opt1.Checked = True
                 lblSkinPath.Text = "Nessuno"
             Else
@@ -26,7 +26,7 @@ Public Class frmSkins
                 _loading = True
                 opt2.Checked = True
                 _loading = False
-                lblSkinPath.Text = _NoSkinPath
+                lblSkinPath.Text = _SkinPath
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
