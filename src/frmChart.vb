@@ -115,7 +115,7 @@ Partial Public Class frmChart
 
             ' The format is taken from the dialog's final FilterIndex, because the user can switch
             ' the file type after the dialog opens; any index other than 1 to 3 saves as BMP.
-            Dim imgFormat = New ImageFormat(Guid.NewGuid)
+            Dim imgFormat As ImageFormat
             Select Case dlg.FilterIndex
                 Case 1
                     imgFormat = Imaging.ImageFormat.Jpeg
@@ -165,36 +165,28 @@ Partial Public Class frmChart
     Private Sub XAxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XAxisToolStripMenuItem.Click
         Try
             ' Only the X axis page is shown; errors from the property dialog are ignored.
-            Dim flgX = New PropertyPageFlags
-            flgX = flgX Or PropertyPageFlags.XAxis
-            c1Chart.ShowProperties(flgX)
+            c1Chart.ShowProperties(PropertyPageFlags.XAxis)
         Catch
         End Try
     End Sub
 
     Private Sub YAxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YAxisToolStripMenuItem.Click
         Try
-            Dim flgY = New PropertyPageFlags
-            flgY = flgY Or PropertyPageFlags.YAxis
-            c1Chart.ShowProperties(flgY)
+            c1Chart.ShowProperties(PropertyPageFlags.YAxis)
         Catch
 
         End Try
     End Sub
     Private Sub btnChartType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChartType.Click
         Try
-            Dim flgCh = New PropertyPageFlags
-            flgCh = flgCh Or PropertyPageFlags.Chart
-            c1Chart.ShowProperties(flgCh)
+            c1Chart.ShowProperties(PropertyPageFlags.Chart)
         Catch
         End Try
     End Sub
 
     Private Sub btnLineStyle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLineStyle.Click
         Try
-            Dim flgLs = New PropertyPageFlags
-            flgLs = flgLs Or PropertyPageFlags.Series
-            c1Chart.ShowProperties(flgLs)
+            c1Chart.ShowProperties(PropertyPageFlags.Series)
         Catch
         End Try
     End Sub
