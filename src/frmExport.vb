@@ -59,7 +59,6 @@ Partial Public Class frmExport
                             Me.prgExport2.Maximum = I + 1
                             Me.prgExport2.Value = I
 
-                            FN = ""
                             ' The file name comes from the checkbox text between the first and
                             ' second hyphen. For example, "3 - Results Table" becomes
                             ' "Results_Table.xls", and then "...\Tables\Results.xls" after the
@@ -198,7 +197,6 @@ Partial Public Class frmExport
                             Me.prgExport1.Value = I
 
                             Dim tmpProject As New Project(False)
-                            StrFN = ""
                             ' This sets the live chart's background to white, and it stays white
                             ' after the export.
                             CType(Me.GOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1Chart.C1Chart).BackColor = Color.White
