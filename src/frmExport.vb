@@ -1,3 +1,4 @@
+Imports C1.Win.C1FlexGrid
 Partial Public Class frmExport
     Public TOptionsControls As New Collection
     Public GOptionsControls As New Collection
@@ -72,7 +73,7 @@ Partial Public Class frmExport
                             ' non-numeric prefix makes Item throw.
                             Call Project.RemoveInfinity(CType(Me.TOptionsControls.Item(Val(FO.Text.Split("-")(0))), C1.Win.C1FlexGrid.C1FlexGrid))
 
-                            Me.TOptionsControls.Item(Val(FO.Text.Split("-")(0))).SaveExcel(FN, "Sheet_" & Val(FO.Text.Split("-")(0)), 57)
+                            Me.TOptionsControls.Item(Val(FO.Text.Split("-")(0))).SaveExcel(FN, "Sheet_" & Val(FO.Text.Split("-")(0)), FileFlags.IncludeFixedCells Or FileFlags.VisibleOnly Or FileFlags.SaveMergedRanges Or FileFlags.AsDisplayed)
 
                             Cursor = Cursors.Default
                         End If
@@ -243,7 +244,7 @@ Partial Public Class frmExport
                         If FO.Tag = 2 Then
                             Cursor = Cursors.WaitCursor
 
-                            Call Me.TOptionsControls.Item(Val(FO.Text.Split("-")(0))).PrintGrid(FO.Text, 28)
+                            Call Me.TOptionsControls.Item(Val(FO.Text.Split("-")(0))).PrintGrid(FO.Text, PrintGridFlags.FitToPage Or PrintGridFlags.ShowPreviewDialog Or PrintGridFlags.ShowPrintDialog)
 
                             Cursor = Cursors.Default
                         End If

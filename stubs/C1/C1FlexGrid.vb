@@ -61,7 +61,6 @@ Namespace Global.C1.Win.C1FlexGrid
         GeneralCenter
         CenterCenter
     End Enum
-    ' 57 = IncludeFixedCells + VisibleOnly + SaveMergedRanges + AsDisplayed.
     <Flags> Public Enum FileFlags
         None = 0
         IncludeFixedCells = 1
@@ -69,7 +68,6 @@ Namespace Global.C1.Win.C1FlexGrid
         SaveMergedRanges = 16   ' accepted; the grid has no merged ranges
         AsDisplayed = 32
     End Enum
-    ' 28 = FitToPage + ShowPreviewDialog + ShowPrintDialog.
     <Flags> Public Enum PrintGridFlags
         None = 0
         FitToPageWidth = 2
