@@ -29,20 +29,20 @@ Public Class frmUpdates
 
             Dim ucheck As New com.belrilin.www.BelrilinVerifier
 
-            Dim tmp As String = ""
+            Dim strReply As String = ""
 
             With ucheck
-                tmp = .Jaldetia_CheckUpdates(tmp_mySoftware, tmp_Version)
+                strReply = .Jaldetia_CheckUpdates(tmp_mySoftware, tmp_Version)
 
                 ' The reply is pipe-delimited, with a status first: "OK|latest|notes" when newer,
                 ' "NA" when current, anything else is shown as an error. An "OK" reply with fewer
                 ' than three fields throws and is reported by the Catch below.
-                If (tmp.Split("|"c)(0)) = "OK" Then
-                    lblLastVer.Text = tmp.Split("|"c)(1)
-                    lblNotes.Text = tmp.Split("|"c)(2)
+                If (strReply.Split("|"c)(0)) = "OK" Then
+                    lblLastVer.Text = strReply.Split("|"c)(1)
+                    lblNotes.Text = strReply.Split("|"c)(2)
                     lnkDownload.Visible = True
                     lnkView.Visible = True
-                ElseIf (tmp.Split("|"c)(0)) = "NA" Then
+                ElseIf (strReply.Split("|"c)(0)) = "NA" Then
                     lblLastVer.Text = tmp_Version
                     ' Uses the caption grey so the version does not stand out as new.
                     lblLastVer.ForeColor = lblVer1.ForeColor
@@ -54,7 +54,7 @@ Public Class frmUpdates
                     Me.Close()
 
                 Else
-                    MsgBox("Error: " & tmp, MsgBoxStyle.Information, Nothing)
+                    MsgBox("Error: " & strReply, MsgBoxStyle.Information, Nothing)
                     Me.Close()
                 End If
             End With
@@ -91,14 +91,14 @@ Public Class frmUpdates
 
         ' Example: "NTS Pro (x64)" becomes "NTS Pro", then "NTSDisc-PRO"; Substring(4) skips "NTS"
         ' and one separator.
-        Dim StrI As String = tmp_mySoftware.Trim
-        If StrI.Contains("(") Then
-            StrI = StrI.Substring(0, StrI.IndexOf("(")).Trim()
+        Dim strPage As String = tmp_mySoftware.Trim
+        If strPage.Contains("(") Then
+            strPage = strPage.Substring(0, strPage.IndexOf("(")).Trim()
         End If
 
-        If StrI.StartsWith("NTS") Then
-            StrI = "NTSDisc-" & UCase(StrI.Substring(4))
+        If strPage.StartsWith("NTS") Then
+            strPage = "NTSDisc-" & UCase(strPage.Substring(4))
         End If
-        Project.Navigate2("http://www.bridafen.com/#!" & StrI & "/c17gu")
+        Project.Navigate2("http://www.bridafen.com/#!" & strPage & "/c17gu")
     End Sub
 End Class
