@@ -324,7 +324,7 @@ Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.
 
 
         ' TestData1 is cleared at each import, so it holds only the last confirmed set.
-        Dim stTestData1 As New stTestData
+        Dim stTestData1 As stTestData
 
 
         For j = 1 To dgPreview.Rows.Count - 1
